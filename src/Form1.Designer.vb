@@ -52,6 +52,7 @@ Partial Class Form1
         Me.TextBox8.Location = New System.Drawing.Point(170, 224)
         Me.TextBox9.Location = New System.Drawing.Point(170, 250)
         Me.TextBox10.Location = New System.Drawing.Point(170, 276)
+        Me.ListBox2.DisplayMember = "Name"
         Me.ListBox2.Location = New System.Drawing.Point(300, 42)
         Me.ListBox2.Size = New System.Drawing.Size(250, 134)
         Me.txtopend.Multiline = True

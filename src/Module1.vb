@@ -8,7 +8,7 @@ Module Module1
         On Error Resume Next
         ' Cleared first so the list holds only the files found on this pass.
         Form1.ListBox2.Items.Clear()
-        Dim DirInfo As New System.IO.DirectoryInfo("C:\Bileti")
+        Dim DirInfo As New System.IO.DirectoryInfo("C:/Bileti")
         Dim fileinfo As System.IO.FileInfo() = DirInfo.GetFiles("*.dat")
         Dim finfo As System.IO.FileInfo
         For Each finfo In fileinfo
@@ -19,9 +19,9 @@ Module Module1
 
 
     Public Function ListBileti() As Integer
-        If IO.File.Exists("C:\Bileti\" & Form1.ListBox2.Text) Then
+        If IO.File.Exists("C:/Bileti/" & Form1.ListBox2.Text) Then
             Dim readtext As IO.StreamReader
-            readtext = New IO.StreamReader("C:\Bileti\" & Form1.ListBox2.Text)
+            readtext = New IO.StreamReader("C:/Bileti/" & Form1.ListBox2.Text)
             Form1.txtopend.Text = readtext.ReadToEnd()
             readtext.Close()
             Form1.txtopend.Select(0, 0)
@@ -52,15 +52,15 @@ Module Module1
         savedata = savedata & Form1.TextBox8.Text & vbNewLine
         savedata = savedata & Form1.TextBox9.Text & vbNewLine
         savedata = savedata & Form1.TextBox10.Text & vbNewLine
-        If (My.Computer.FileSystem.DirectoryExists("C:\Bileti")) Then
+        If (My.Computer.FileSystem.DirectoryExists("C:/Bileti")) Then
         Else
             ' The folder must exist before the StreamWriter can create a file in it.
-            MkDir("C:\Bileti")
+            MkDir("C:/Bileti")
         End If
 
         ' The name comes from the two route indexes, so saving the same route again overwrites its
         ' file, and an empty selection gives an index of -1 in the name.
-        Dim objWriter As New System.IO.StreamWriter("C:\Bileti\" & "bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat")
+        Dim objWriter As New System.IO.StreamWriter("C:/Bileti/" & "bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat")
         objWriter.WriteLine(savedata)
         objWriter.Close()
         Form1.labelinfo.Text = "C:\bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat"
@@ -69,9 +69,9 @@ Module Module1
     End Function
 
     Public Function opendata() As Integer
-        If IO.File.Exists("C:\Bileti\" & "bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat") Then
+        If IO.File.Exists("C:/Bileti/" & "bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat") Then
             Dim readtext As IO.StreamReader
-            readtext = New IO.StreamReader("C:\Bileti\" & "bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat")
+            readtext = New IO.StreamReader("C:/Bileti/" & "bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat")
             Form1.txtopend.Text = readtext.ReadToEnd()
             readtext.Close()
             Form1.txtopend.Select(0, 0)
