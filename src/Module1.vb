@@ -26,7 +26,7 @@ Module Module1
             readtext.Close()
             Form1.txtopend.Select(0, 0)
             setgrad()
-            Form1.labelinfo.Text = "C:\bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat"
+            Form1.labelinfo.Text = "C:/Bileti/bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat"
             Form1.Text = "[ " & Form1.labelinfo.Text & " ] Билети"
         Else
             MsgBox("Не съществува такъв запис", MsgBoxStyle.Exclamation, "Info")
@@ -63,7 +63,7 @@ Module Module1
         Dim objWriter As New System.IO.StreamWriter("C:/Bileti/" & "bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat")
         objWriter.WriteLine(savedata)
         objWriter.Close()
-        Form1.labelinfo.Text = "C:\bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat"
+        Form1.labelinfo.Text = "C:/Bileti/bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat"
         Form1.Text = "[ " & Form1.labelinfo.Text & " ] Билети"
         BiletiView()
     End Function
@@ -77,7 +77,7 @@ Module Module1
             Form1.txtopend.Select(0, 0)
             setgrad()
 
-            Form1.labelinfo.Text = "C:\bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat"
+            Form1.labelinfo.Text = "C:/Bileti/bileti-" & Form1.txtfrom.SelectedIndex & "-" & Form1.txtto.SelectedIndex & ".dat"
             Form1.Text = "[ " & Form1.labelinfo.Text & " ] Билети"
         Else
             MsgBox("Не съществува такъв запис", MsgBoxStyle.Exclamation, "Info")
@@ -109,8 +109,12 @@ Module Module1
         temp4 = Form1.TextBox4.Text
         temp5 = Form1.TextBox5.Text
         temp6 = Form1.TextBox6.Text
+        temp7 = ""
+        temp8 = ""
+        temp9 = ""
+        temp10 = ""
         ' From here on, a field that CDbl cannot convert skips only that statement, and its result
-        ' keeps the value it already had.
+        ' stays empty, as cleared above.
         On Error Resume Next
         ' For example 80 % full, 0.10 per km and 200 km give 0.8 * 0.1 * 200 = 16.
         temp7 = (CDbl(temp5) / 100) * CDbl(temp4) * CDbl(temp6) ' Попълнено (%) * Цена км * Километри

@@ -47,7 +47,7 @@ Public Class FormTests
     End Function
 
     <Fact>
-    Public Sub CalculateFillsTheResultsAndABadFieldLeavesThoseThatNeedIt()
+    Public Sub CalculateFillsTheResultsAndABadFieldEmptiesThoseThatNeedIt()
         Dim f = Filled()
         f.Button1.PerformClick()
         Assert.Equal(Record, Fields(f))
@@ -55,7 +55,7 @@ Public Class FormTests
         f.TextBox1.Text = "0.6"
         f.TextBox3.Text = "x"
         f.Button1.PerformClick()
-        Assert.Equal({"16", "8", "240", "232"}, Fields(f).Skip(9))
+        Assert.Equal({"16", "", "240", ""}, Fields(f).Skip(9))
     End Sub
 
     <Fact>
@@ -82,8 +82,8 @@ Public Class FormTests
         Dim f = SavedTwice()
         Assert.Equal(Record, IO.File.ReadAllLines("C:/Bileti/bileti-1-3.dat").Take(13))
         Assert.Equal({"bileti-1-3.dat", "bileti-1-4.dat"}, f.ListBox2.Items.Cast(Of Object).Select(AddressOf f.ListBox2.GetItemText).OrderBy(Function(n) n))
-        Assert.Equal("C:\bileti-1-4.dat", f.labelinfo.Text)
-        Assert.Equal("[ C:\bileti-1-4.dat ] Билети", f.Text)
+        Assert.Equal("C:/Bileti/bileti-1-4.dat", f.labelinfo.Text)
+        Assert.Equal("[ C:/Bileti/bileti-1-4.dat ] Билети", f.Text)
     End Sub
 
     <Fact>
