@@ -1,5 +1,5 @@
 Module Module1
-    Public temp1, temp2, temp3, temp4, temp5, temp6, temp7, temp8, temp9, temp10 As String
+    Public busPrice, fuelPrice, discount, kmPrice, fillPercent, kilometres, ticketsPrice, discountedPrice, fuelCost, difference As String
     Public red1, red2, red3, red4, red5, red6, red7, red8, red9, red10 As String
     Public carnomer, destination As String
     Public savedata As String
@@ -103,33 +103,33 @@ Module Module1
 
 
     Public Function Calculateticket() As Integer
-        temp1 = Form1.TextBox1.Text
-        temp2 = Form1.TextBox2.Text
-        temp3 = Form1.TextBox3.Text
-        temp4 = Form1.TextBox4.Text
-        temp5 = Form1.TextBox5.Text
-        temp6 = Form1.TextBox6.Text
-        temp7 = ""
-        temp8 = ""
-        temp9 = ""
-        temp10 = ""
+        busPrice = Form1.TextBox1.Text
+        fuelPrice = Form1.TextBox2.Text
+        discount = Form1.TextBox3.Text
+        kmPrice = Form1.TextBox4.Text
+        fillPercent = Form1.TextBox5.Text
+        kilometres = Form1.TextBox6.Text
+        ticketsPrice = ""
+        discountedPrice = ""
+        fuelCost = ""
+        difference = ""
         ' From here on, a field that CDbl cannot convert skips only that statement, and its result
         ' stays empty, as cleared above.
         On Error Resume Next
         ' For example 80 % full, 0.10 per km and 200 km give 0.8 * 0.1 * 200 = 16.
-        temp7 = (CDbl(temp5) / 100) * CDbl(temp4) * CDbl(temp6) ' Попълнено (%) * Цена км * Километри
+        ticketsPrice = (CDbl(fillPercent) / 100) * CDbl(kmPrice) * CDbl(kilometres) ' Попълнено (%) * Цена км * Километри
         ' With a factor of 0.5 the 16 becomes 8.
-        temp8 = CDbl(temp7) * CDbl(temp3) ' цена с намален билет
+        discountedPrice = CDbl(ticketsPrice) * CDbl(discount) ' цена с намален билет
         ' For example 0.3 * 2 * 200 = 120.
-        temp9 = CDbl(temp1) * CDbl(temp2) * CDbl(temp6) ' цена на автобус * цена на гориво * километри
+        fuelCost = CDbl(busPrice) * CDbl(fuelPrice) * CDbl(kilometres) ' цена на автобус * цена на гориво * километри
         ' Cost minus income, so 120 - 8 = 112; a positive result means fuel costs more than
         ' tickets bring in.
-        temp10 = CDbl(temp9) - CDbl(temp8)
+        difference = CDbl(fuelCost) - CDbl(discountedPrice)
 
-        Form1.TextBox7.Text = temp7
-        Form1.TextBox8.Text = temp8
-        Form1.TextBox9.Text = temp9
-        Form1.TextBox10.Text = temp10
+        Form1.TextBox7.Text = ticketsPrice
+        Form1.TextBox8.Text = discountedPrice
+        Form1.TextBox9.Text = fuelCost
+        Form1.TextBox10.Text = difference
     End Function
 
 
